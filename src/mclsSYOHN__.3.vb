@@ -363,9 +363,48 @@ Partial Public Class mclsSYOHN配列
     '           false      :   失敗
     '----------------------------------------------------------------------
     Public Function FncSyohn_Delete配列() As Boolean
+        Dim pc_Kaisya As OracleParameter
+        Dim pc_Tenpo As OracleParameter
+        Dim pc_Jan As OracleParameter
+
+        Dim cmdSYOHN As OracleCommand
+        cmdSYOHN = New OracleCommand
+        Dim strSQL As String
+
         Dim bolRet As Boolean
         bolRet = True
 
+        strSQL = ""
+        strSQL = strSQL & "DELETE FROM SYOHN "
+        strSQL = strSQL & " WHERE"
+        strSQL = strSQL & "     KAISYA= :KAISYA "
+        strSQL = strSQL & " AND TENPO= :TENPO "
+        strSQL = strSQL & " AND CD= :JAN "
+
+        'INPARAMの設定
+        pc_Kaisya = New OracleParameter("KAISYA", OracleDbType.Int32)
+        pc_Tenpo = New OracleParameter("TENPO", OracleDbType.Int32)
+        pc_Jan = New OracleParameter("JAN", OracleDbType.Int64)
+
+        pc_Kaisya.Direction = ParameterDirection.Input
+        pc_Tenpo.Direction = ParameterDirection.Input
+        pc_Jan.Direction = ParameterDirection.Input
+
+        pc_Kaisya.Value = mintKAISYA
+        pc_Tenpo.Value = mintTENPO
+        pc_Jan.Value = mlngCD
+
+        'パラメータバインド
+        With cmdSYOHN
+            .Parameters.Add(pc_Kaisya)
+            .Parameters.Add(pc_Tenpo)
+            .Parameters.Add(pc_Jan)
+        End With
+
+        'SQL実行
+        bolRet = FncSQL_write_Exec_No(cmdSYOHN, strSQL)
+
+        cmdSYOHN = Nothing
 
         Return bolRet
     End Function

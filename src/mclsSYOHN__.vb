@@ -676,7 +676,7 @@ Partial Public Class mclsSYOHN配列
         Dim strSQL As String
 
         strSQL = ""
-        strSQL += "SELECT *  SYOHN "
+        strSQL += "SELECT *  FROM SYOHN "
         strSQL += " WHERE"
         strSQL += "     KAISYA= :KAISYA "
         strSQL += " AND TENPO= :TENPO "
@@ -699,6 +699,7 @@ Partial Public Class mclsSYOHN配列
             .Parameters.Add(objOraParaTEMPO)
             .Parameters.Add(objOraParaCD)
         End With
+        FncSSyohn_Select配列 = FncSQL_Read_Exec_Table(objOraCmd, Nothing, strSQL, New DataTable)
 
         objOraCmd = Nothing
     End Function

@@ -43,6 +43,17 @@ Public Module Batch
         Return dtb
     End Function
 
+    ' The error log that the library's failing calls append to.
+    Public ReadOnly LogFile As String = IO.Path.Combine(AppContext.BaseDirectory, "LOG", "clsSYOHN配列.log")
+
+    Public Sub ClearLog()
+        If IO.File.Exists(LogFile) Then IO.File.Delete(LogFile)
+    End Sub
+
+    Public Function LogText() As String
+        Return If(IO.File.Exists(LogFile), IO.File.ReadAllText(LogFile), "")
+    End Function
+
     Public Sub Finish(obj As mclsSYOHN配列)
         obj.mtrnOracle.Rollback()
         obj.mcnnMate.Close()

@@ -27,4 +27,33 @@ Public Class SyohnTests
         Assert.Equal("TEST", CStr(r("PGMID")))
     End Sub
 
+    <Fact>
+    Public Sub Delete_removes_the_keyed_rows_and_keeps_the_others()
+        Dim obj = Open()
+        FillProducts(obj, 3)
+        Assert.True(obj.FncSyohn_InSert配列())
+        obj.mlngCD(1) = 4900000000002
+        obj.gintMax = 2
+
+        Assert.True(obj.FncSyohn_Delete配列())
+
+        Dim t = Rows(obj, "SELECT CD FROM SYOHN")
+        Finish(obj)
+        Assert.Equal(4900000000001D, CDec(Assert.Single(t.Rows)("CD")))
+    End Sub
+
+    <Fact>
+    Public Sub Lookup_runs_on_existing_keys_and_logs_when_it_cannot_run()
+        Dim obj = Open()
+        FillProducts(obj, 2)
+        Assert.True(obj.FncSyohn_InSert配列())
+        Assert.True(obj.FncSSyohn_Select配列())
+
+        ClearLog()
+        obj.gintMax = 3
+        Assert.False(obj.FncSSyohn_Select配列())
+        Finish(obj)
+        Assert.Contains("FROM SYOHN", LogText())
+    End Sub
+
 End Class
