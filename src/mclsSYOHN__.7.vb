@@ -123,6 +123,8 @@ Partial Public Class mclsSYOHN配列
         ReDim Preserve mintBHDATE(intI)     '返品発注日
         ReDim Preserve mintMenKubn(intI)    '免税区分
         ReDim Preserve mintFPOINT(intI)     'フリーポイント
+        ReDim Preserve mstrMEMO2(intI)      '印刷用メモ
+        ReDim Preserve mstrMEMO3(intI)      'おまかせ用写真説明
         ReDim Preserve mintTAXNO_D(intI)    '消費税区分
         ReDim Preserve mintTAXNO(intI)      '外税区分
         ReDim Preserve mintTAXNO2(intI)     '内外税分設定区分[PTAXNO2]
@@ -139,6 +141,7 @@ Partial Public Class mclsSYOHN配列
         ReDim Preserve mintKOSTIME(intI)    '更新時刻
         ReDim Preserve mintTNMTNO(intI)     'トランザクションNo
         ReDim Preserve mstrPGMID(intI)      'ＰＧＭＩＤ
+        ReDim Preserve mintDATE(intI)       'DATE
     End Sub
 
     '商品変数の定義
