@@ -1,5 +1,3 @@
-Imports clsSYOHN配列
-
 ' Adds two products, puts them on a stocktake, lists the stocktake's products and commits,
 ' as the larger program does with mclsSYOHN配列.
 Module Program

@@ -1,5 +1,3 @@
-Imports clsSYOHN配列
-
 ' Test helper: the caller's part of the larger program. Opens mcnnMate from the SYOHN_DB setting,
 ' begins mtrnOracle, and reads what reached the tables inside that transaction.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
@@ -33,9 +31,29 @@ Public Module Batch
         obj.gintMax = n
     End Sub
 
+    Public Sub AddProducts(obj As mclsSYOHN配列, n As Integer)
+        FillProducts(obj, n)
+        Assert.True(obj.FncSyohn_InSert配列())
+    End Sub
+
+    ' Puts the given codes of store 10 on stocktake tnmtno of company 1, store 10.
+    Public Sub AddStocktake(obj As mclsSYOHN配列, tnmtno As Integer, ParamArray jans() As Long)
+        Dim n As Integer = jans.Length
+        obj.mintKAISYA = Enumerable.Repeat(1, n).ToArray()
+        obj.mintTENPO = Enumerable.Repeat(10, n).ToArray()
+        obj.mintTNMTNO = Enumerable.Repeat(tnmtno, n).ToArray()
+        obj.mintTTENPO = Enumerable.Repeat(10, n).ToArray()
+        obj.mintTBUMON = Enumerable.Range(30, n).ToArray()
+        obj.mlngTJAN = jans
+        obj.mintTYOU = Enumerable.Range(5, n).ToArray()
+        obj.mintTANA = Enumerable.Range(1, n).ToArray()
+        obj.gintMax = n
+        Assert.True(obj.FncTanakan_Insert配列())
+    End Sub
+
     ' Rows of a query run on the batch's own connection and transaction.
     Public Function Rows(obj As mclsSYOHN配列, sql As String) As DataTable
-        Dim cmd As New Oracle.DataAccess.Client.OracleCommand With {.CommandText = sql, .Connection = obj.mcnnMate}
+        Dim cmd As New OracleCommand With {.CommandText = sql, .Connection = obj.mcnnMate}
         Dim dtb As New DataTable
         Dim rdr = cmd.ExecuteReader()
         dtb.Load(rdr)
