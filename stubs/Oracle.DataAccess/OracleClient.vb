@@ -28,7 +28,7 @@ Namespace Oracle.DataAccess.Client
 
     Public Class OracleConnection
         Private ReadOnly mConnection As New MySqlConnection
-        Friend mTransaction As OracleTransaction
+        Friend mOpenTransaction As OracleTransaction
 
         Public Property ConnectionString As String
             Get
@@ -45,16 +45,16 @@ Namespace Oracle.DataAccess.Client
 
         Public Sub Close()
             mConnection.Close()
-            mTransaction = Nothing
+            mOpenTransaction = Nothing
         End Sub
 
         Public Function BeginTransaction() As OracleTransaction
-            mTransaction = New OracleTransaction(Me, mConnection.BeginTransaction())
-            Return mTransaction
+            mOpenTransaction = New OracleTransaction(Me, mConnection.BeginTransaction())
+            Return mOpenTransaction
         End Function
 
         Friend Function NewCommand(sql As String) As MySqlCommand
-            Return New MySqlCommand(sql, mConnection, mTransaction?.mTransaction)
+            Return New MySqlCommand(sql, mConnection, mOpenTransaction?.mTransaction)
         End Function
     End Class
 
@@ -69,12 +69,12 @@ Namespace Oracle.DataAccess.Client
 
         Public Sub Commit()
             mTransaction.Commit()
-            mConnection.mTransaction = Nothing
+            mConnection.mOpenTransaction = Nothing
         End Sub
 
         Public Sub Rollback()
             mTransaction.Rollback()
-            mConnection.mTransaction = Nothing
+            mConnection.mOpenTransaction = Nothing
         End Sub
     End Class
 
