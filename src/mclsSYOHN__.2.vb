@@ -167,6 +167,7 @@ Partial Public Class mclsSYOHN配列
         '### 2020/03/04 START
         strSQL__1 = strSQL__1 & " ,MENKUBN "
         '### 2020/03/04 END
+        strSQL__1 = strSQL__1 & " ,FPOINT "
 
         '### 2020/04/15 Start
         strSQL__1 = strSQL__1 & " ,TAXNO_D "
@@ -308,6 +309,7 @@ Partial Public Class mclsSYOHN配列
         '### 2020/03/04 START
         strSQL__1 = strSQL__1 & " ,MENKUBN "
         '### 2020/03/04 END
+        strSQL__1 = strSQL__1 & " ,FPOINT "
 
         '### 2020/04/15 Start
         strSQL__1 = strSQL__1 & " ,TAXNO_D "

@@ -46,14 +46,17 @@ Public Class HistoryTests
     <Fact>
     Public Sub Ended_copy_marks_the_history_rows_with_flag_3()
         Dim obj = Open()
-        AddProducts(obj, 2)
+        FillProducts(obj, 2)
+        obj.mintFPOINT(1) = 7
+        Assert.True(obj.FncSyohn_InSert配列())
 
         Assert.True(obj.FncSSyohn_InsertSelect_H1294MT())
 
-        Dim t = Rows(obj, "SELECT CD, NM, DELFLAG FROM SSYOHN ORDER BY CD")
+        Dim t = Rows(obj, "SELECT CD, NM, FPOINT, DELFLAG FROM SSYOHN ORDER BY CD")
         Finish(obj)
         Assert.Equal({3D, 3D}, t.AsEnumerable().Select(Function(r) CDec(r("DELFLAG"))))
         Assert.Equal("商品1", CStr(t.Rows(1)("NM")))
+        Assert.Equal(Of Object)(7D, t.Rows(1)("FPOINT"))
     End Sub
 
     <Fact>
