@@ -26,55 +26,55 @@ Partial Public Class mclsSYOHN配列
         ' here, and no product row is created for it.
         SQL += " AND CD= :JAN "
         '
-        Dim WK_PARAM1 As New Oracle.DataAccess.Client.OracleParameter("KAISYA", Oracle.DataAccess.Client.OracleDbType.Int32)
-        Dim WK_PARAM2 As New Oracle.DataAccess.Client.OracleParameter("TENPO", Oracle.DataAccess.Client.OracleDbType.Int32)
-        Dim WK_PARAM3 As New Oracle.DataAccess.Client.OracleParameter("JAN", Oracle.DataAccess.Client.OracleDbType.Int64)
-        Dim WK_PARAM4 As New Oracle.DataAccess.Client.OracleParameter("ZKOSU", Oracle.DataAccess.Client.OracleDbType.Decimal)
-        Dim WK_PARAM5 As New Oracle.DataAccess.Client.OracleParameter("ZDKEI", Oracle.DataAccess.Client.OracleDbType.Decimal)
-        Dim WK_PARAM6 As New Oracle.DataAccess.Client.OracleParameter("ZUKEI", Oracle.DataAccess.Client.OracleDbType.Decimal)
-        Dim WK_PARAM7 As New Oracle.DataAccess.Client.OracleParameter("HENDATE", Oracle.DataAccess.Client.OracleDbType.Int32)
-        Dim WK_PARAM8 As New Oracle.DataAccess.Client.OracleParameter("KOSDATE", Oracle.DataAccess.Client.OracleDbType.Int32)
-        Dim WK_PARAM9 As New Oracle.DataAccess.Client.OracleParameter("KOSTIME", Oracle.DataAccess.Client.OracleDbType.Int32)
-        Dim WK_PARAM10 As New Oracle.DataAccess.Client.OracleParameter("TNMTNO", Oracle.DataAccess.Client.OracleDbType.Int32)
-        Dim WK_PARAM11 As New Oracle.DataAccess.Client.OracleParameter("PGMID", Oracle.DataAccess.Client.OracleDbType.Varchar2)
-        WK_PARAM1.Direction = ParameterDirection.Input
-        WK_PARAM2.Direction = ParameterDirection.Input
-        WK_PARAM3.Direction = ParameterDirection.Input
-        WK_PARAM4.Direction = ParameterDirection.Input
-        WK_PARAM5.Direction = ParameterDirection.Input
-        WK_PARAM6.Direction = ParameterDirection.Input
-        WK_PARAM7.Direction = ParameterDirection.Input
-        WK_PARAM8.Direction = ParameterDirection.Input
-        WK_PARAM9.Direction = ParameterDirection.Input
-        WK_PARAM10.Direction = ParameterDirection.Input
-        WK_PARAM11.Direction = ParameterDirection.Input
+        Dim paraKAISYA As New Oracle.DataAccess.Client.OracleParameter("KAISYA", Oracle.DataAccess.Client.OracleDbType.Int32)
+        Dim paraTENPO As New Oracle.DataAccess.Client.OracleParameter("TENPO", Oracle.DataAccess.Client.OracleDbType.Int32)
+        Dim paraJAN As New Oracle.DataAccess.Client.OracleParameter("JAN", Oracle.DataAccess.Client.OracleDbType.Int64)
+        Dim paraZKOSU As New Oracle.DataAccess.Client.OracleParameter("ZKOSU", Oracle.DataAccess.Client.OracleDbType.Decimal)
+        Dim paraZDKEI As New Oracle.DataAccess.Client.OracleParameter("ZDKEI", Oracle.DataAccess.Client.OracleDbType.Decimal)
+        Dim paraZUKEI As New Oracle.DataAccess.Client.OracleParameter("ZUKEI", Oracle.DataAccess.Client.OracleDbType.Decimal)
+        Dim paraHENDATE As New Oracle.DataAccess.Client.OracleParameter("HENDATE", Oracle.DataAccess.Client.OracleDbType.Int32)
+        Dim paraKOSDATE As New Oracle.DataAccess.Client.OracleParameter("KOSDATE", Oracle.DataAccess.Client.OracleDbType.Int32)
+        Dim paraKOSTIME As New Oracle.DataAccess.Client.OracleParameter("KOSTIME", Oracle.DataAccess.Client.OracleDbType.Int32)
+        Dim paraTNMTNO As New Oracle.DataAccess.Client.OracleParameter("TNMTNO", Oracle.DataAccess.Client.OracleDbType.Int32)
+        Dim paraPGMID As New Oracle.DataAccess.Client.OracleParameter("PGMID", Oracle.DataAccess.Client.OracleDbType.Varchar2)
+        paraKAISYA.Direction = ParameterDirection.Input
+        paraTENPO.Direction = ParameterDirection.Input
+        paraJAN.Direction = ParameterDirection.Input
+        paraZKOSU.Direction = ParameterDirection.Input
+        paraZDKEI.Direction = ParameterDirection.Input
+        paraZUKEI.Direction = ParameterDirection.Input
+        paraHENDATE.Direction = ParameterDirection.Input
+        paraKOSDATE.Direction = ParameterDirection.Input
+        paraKOSTIME.Direction = ParameterDirection.Input
+        paraTNMTNO.Direction = ParameterDirection.Input
+        paraPGMID.Direction = ParameterDirection.Input
         '
-        WK_PARAM1.Value = mintKAISYA
-        WK_PARAM2.Value = mintTENPO
-        WK_PARAM3.Value = mlngCD
+        paraKAISYA.Value = mintKAISYA
+        paraTENPO.Value = mintTENPO
+        paraJAN.Value = mlngCD
         ' After SubSyohn配列_ReDim, any element left unset is 0, so that row's stock is unchanged.
         ' Its HENDATE, KOSDATE, KOSTIME and TNMTNO are still overwritten with 0.
-        WK_PARAM4.Value = mdecZKOSU
-        WK_PARAM5.Value = mdecZDKEI
-        WK_PARAM6.Value = mdecZUKEI
-        WK_PARAM7.Value = mintHENDATE
-        WK_PARAM8.Value = mintKOSDATE
-        WK_PARAM9.Value = mintKOSTIME
-        WK_PARAM10.Value = mintTNMTNO
-        WK_PARAM11.Value = mstrPGMID
+        paraZKOSU.Value = mdecZKOSU
+        paraZDKEI.Value = mdecZDKEI
+        paraZUKEI.Value = mdecZUKEI
+        paraHENDATE.Value = mintHENDATE
+        paraKOSDATE.Value = mintKOSDATE
+        paraKOSTIME.Value = mintKOSTIME
+        paraTNMTNO.Value = mintTNMTNO
+        paraPGMID.Value = mstrPGMID
         '
         With CMD.Parameters
-            .Add(WK_PARAM4)
-            .Add(WK_PARAM5)
-            .Add(WK_PARAM6)
-            .Add(WK_PARAM7)
-            .Add(WK_PARAM8)
-            .Add(WK_PARAM9)
-            .Add(WK_PARAM10)
-            .Add(WK_PARAM11)
-            .Add(WK_PARAM1)
-            .Add(WK_PARAM2)
-            .Add(WK_PARAM3)
+            .Add(paraZKOSU)
+            .Add(paraZDKEI)
+            .Add(paraZUKEI)
+            .Add(paraHENDATE)
+            .Add(paraKOSDATE)
+            .Add(paraKOSTIME)
+            .Add(paraTNMTNO)
+            .Add(paraPGMID)
+            .Add(paraKAISYA)
+            .Add(paraTENPO)
+            .Add(paraJAN)
         End With
         ' The return value comes from FncSQL_write_Exec_No, which replaces the True set at the
         ' start.
@@ -128,45 +128,45 @@ Partial Public Class mclsSYOHN配列
         SQL += " ,:TANA "
         SQL += " )"
         '
-        Dim WK_PARAM1 As New Oracle.DataAccess.Client.OracleParameter("KAISYA", Oracle.DataAccess.Client.OracleDbType.Int32)
-        Dim WK_PARAM2 As New Oracle.DataAccess.Client.OracleParameter("TENPO", Oracle.DataAccess.Client.OracleDbType.Int32)
-        Dim WK_PARAM3 As New Oracle.DataAccess.Client.OracleParameter("TNMTNO", Oracle.DataAccess.Client.OracleDbType.Int32)
-        Dim WK_PARAM4 As New Oracle.DataAccess.Client.OracleParameter("TTENPO", Oracle.DataAccess.Client.OracleDbType.Int32)
-        Dim WK_PARAM5 As New Oracle.DataAccess.Client.OracleParameter("TBUMON", Oracle.DataAccess.Client.OracleDbType.Int32)
-        Dim WK_PARAM6 As New Oracle.DataAccess.Client.OracleParameter("TJAN", Oracle.DataAccess.Client.OracleDbType.Int64)
-        Dim WK_PARAM7 As New Oracle.DataAccess.Client.OracleParameter("TYOU", Oracle.DataAccess.Client.OracleDbType.Int32)
-        Dim WK_PARAM8 As New Oracle.DataAccess.Client.OracleParameter("TANA", Oracle.DataAccess.Client.OracleDbType.Int32)
+        Dim paraKAISYA As New Oracle.DataAccess.Client.OracleParameter("KAISYA", Oracle.DataAccess.Client.OracleDbType.Int32)
+        Dim paraTENPO As New Oracle.DataAccess.Client.OracleParameter("TENPO", Oracle.DataAccess.Client.OracleDbType.Int32)
+        Dim paraTNMTNO As New Oracle.DataAccess.Client.OracleParameter("TNMTNO", Oracle.DataAccess.Client.OracleDbType.Int32)
+        Dim paraTTENPO As New Oracle.DataAccess.Client.OracleParameter("TTENPO", Oracle.DataAccess.Client.OracleDbType.Int32)
+        Dim paraTBUMON As New Oracle.DataAccess.Client.OracleParameter("TBUMON", Oracle.DataAccess.Client.OracleDbType.Int32)
+        Dim paraTJAN As New Oracle.DataAccess.Client.OracleParameter("TJAN", Oracle.DataAccess.Client.OracleDbType.Int64)
+        Dim paraTYOU As New Oracle.DataAccess.Client.OracleParameter("TYOU", Oracle.DataAccess.Client.OracleDbType.Int32)
+        Dim paraTANA As New Oracle.DataAccess.Client.OracleParameter("TANA", Oracle.DataAccess.Client.OracleDbType.Int32)
         '
-        WK_PARAM1.Direction = ParameterDirection.Input
-        WK_PARAM2.Direction = ParameterDirection.Input
-        WK_PARAM3.Direction = ParameterDirection.Input
-        WK_PARAM4.Direction = ParameterDirection.Input
-        WK_PARAM5.Direction = ParameterDirection.Input
-        WK_PARAM6.Direction = ParameterDirection.Input
-        WK_PARAM7.Direction = ParameterDirection.Input
-        WK_PARAM8.Direction = ParameterDirection.Input
+        paraKAISYA.Direction = ParameterDirection.Input
+        paraTENPO.Direction = ParameterDirection.Input
+        paraTNMTNO.Direction = ParameterDirection.Input
+        paraTTENPO.Direction = ParameterDirection.Input
+        paraTBUMON.Direction = ParameterDirection.Input
+        paraTJAN.Direction = ParameterDirection.Input
+        paraTYOU.Direction = ParameterDirection.Input
+        paraTANA.Direction = ParameterDirection.Input
         '
-        WK_PARAM1.Value = mintKAISYA
-        WK_PARAM2.Value = mintTENPO
-        WK_PARAM3.Value = mintTNMTNO
+        paraKAISYA.Value = mintKAISYA
+        paraTENPO.Value = mintTENPO
+        paraTNMTNO.Value = mintTNMTNO
         ' No ReDim or Clear sub in this class touches mintTTENPO, mintTBUMON, mlngTJAN, mintTYOU
         ' or mintTANA. They keep whatever size the caller gave them, and that size must equal the
         ' length of mintKAISYA, mintTENPO and mintTNMTNO.
-        WK_PARAM4.Value = mintTTENPO
-        WK_PARAM5.Value = mintTBUMON
-        WK_PARAM6.Value = mlngTJAN
-        WK_PARAM7.Value = mintTYOU
-        WK_PARAM8.Value = mintTANA
+        paraTTENPO.Value = mintTTENPO
+        paraTBUMON.Value = mintTBUMON
+        paraTJAN.Value = mlngTJAN
+        paraTYOU.Value = mintTYOU
+        paraTANA.Value = mintTANA
         '
         With CMD.Parameters
-            .Add(WK_PARAM1)
-            .Add(WK_PARAM2)
-            .Add(WK_PARAM3)
-            .Add(WK_PARAM4)
-            .Add(WK_PARAM5)
-            .Add(WK_PARAM6)
-            .Add(WK_PARAM7)
-            .Add(WK_PARAM8)
+            .Add(paraKAISYA)
+            .Add(paraTENPO)
+            .Add(paraTNMTNO)
+            .Add(paraTTENPO)
+            .Add(paraTBUMON)
+            .Add(paraTJAN)
+            .Add(paraTYOU)
+            .Add(paraTANA)
         End With
         FncTanakan_Insert配列 = FncSQL_write_Exec_No(CMD, SQL)
         CMD = Nothing
@@ -191,45 +191,45 @@ Partial Public Class mclsSYOHN配列
         SQL += " AND TENPO= :TENPO "
         SQL += " AND CD= :JAN "
         '
-        Dim WK_PARAM1 As New Oracle.DataAccess.Client.OracleParameter("KAISYA", Oracle.DataAccess.Client.OracleDbType.Int32)
-        Dim WK_PARAM2 As New Oracle.DataAccess.Client.OracleParameter("TENPO", Oracle.DataAccess.Client.OracleDbType.Int32)
-        Dim WK_PARAM3 As New Oracle.DataAccess.Client.OracleParameter("JAN", Oracle.DataAccess.Client.OracleDbType.Int64)
-        Dim WK_PARAM4 As New Oracle.DataAccess.Client.OracleParameter("MIX", Oracle.DataAccess.Client.OracleDbType.Int32)
-        Dim WK_PARAM5 As New Oracle.DataAccess.Client.OracleParameter("HENDATE", Oracle.DataAccess.Client.OracleDbType.Int32)
-        Dim WK_PARAM6 As New Oracle.DataAccess.Client.OracleParameter("KOSDATE", Oracle.DataAccess.Client.OracleDbType.Int32)
-        Dim WK_PARAM7 As New Oracle.DataAccess.Client.OracleParameter("KOSTIME", Oracle.DataAccess.Client.OracleDbType.Int32)
-        Dim WK_PARAM8 As New Oracle.DataAccess.Client.OracleParameter("TNMTNO", Oracle.DataAccess.Client.OracleDbType.Int32)
-        Dim WK_PARAM9 As New Oracle.DataAccess.Client.OracleParameter("PGMID", Oracle.DataAccess.Client.OracleDbType.Varchar2)
-        WK_PARAM1.Direction = ParameterDirection.Input
-        WK_PARAM2.Direction = ParameterDirection.Input
-        WK_PARAM3.Direction = ParameterDirection.Input
-        WK_PARAM4.Direction = ParameterDirection.Input
-        WK_PARAM5.Direction = ParameterDirection.Input
-        WK_PARAM6.Direction = ParameterDirection.Input
-        WK_PARAM7.Direction = ParameterDirection.Input
-        WK_PARAM8.Direction = ParameterDirection.Input
-        WK_PARAM9.Direction = ParameterDirection.Input
+        Dim paraKAISYA As New Oracle.DataAccess.Client.OracleParameter("KAISYA", Oracle.DataAccess.Client.OracleDbType.Int32)
+        Dim paraTENPO As New Oracle.DataAccess.Client.OracleParameter("TENPO", Oracle.DataAccess.Client.OracleDbType.Int32)
+        Dim paraJAN As New Oracle.DataAccess.Client.OracleParameter("JAN", Oracle.DataAccess.Client.OracleDbType.Int64)
+        Dim paraMIX As New Oracle.DataAccess.Client.OracleParameter("MIX", Oracle.DataAccess.Client.OracleDbType.Int32)
+        Dim paraHENDATE As New Oracle.DataAccess.Client.OracleParameter("HENDATE", Oracle.DataAccess.Client.OracleDbType.Int32)
+        Dim paraKOSDATE As New Oracle.DataAccess.Client.OracleParameter("KOSDATE", Oracle.DataAccess.Client.OracleDbType.Int32)
+        Dim paraKOSTIME As New Oracle.DataAccess.Client.OracleParameter("KOSTIME", Oracle.DataAccess.Client.OracleDbType.Int32)
+        Dim paraTNMTNO As New Oracle.DataAccess.Client.OracleParameter("TNMTNO", Oracle.DataAccess.Client.OracleDbType.Int32)
+        Dim paraPGMID As New Oracle.DataAccess.Client.OracleParameter("PGMID", Oracle.DataAccess.Client.OracleDbType.Varchar2)
+        paraKAISYA.Direction = ParameterDirection.Input
+        paraTENPO.Direction = ParameterDirection.Input
+        paraJAN.Direction = ParameterDirection.Input
+        paraMIX.Direction = ParameterDirection.Input
+        paraHENDATE.Direction = ParameterDirection.Input
+        paraKOSDATE.Direction = ParameterDirection.Input
+        paraKOSTIME.Direction = ParameterDirection.Input
+        paraTNMTNO.Direction = ParameterDirection.Input
+        paraPGMID.Direction = ParameterDirection.Input
         '
-        WK_PARAM1.Value = mintKAISYA
-        WK_PARAM2.Value = mintTENPO
-        WK_PARAM3.Value = mlngCD
-        WK_PARAM4.Value = mintMIX
-        WK_PARAM5.Value = mintHENDATE
-        WK_PARAM6.Value = mintKOSDATE
-        WK_PARAM7.Value = mintKOSTIME
-        WK_PARAM8.Value = mintTNMTNO
-        WK_PARAM9.Value = mstrPGMID
+        paraKAISYA.Value = mintKAISYA
+        paraTENPO.Value = mintTENPO
+        paraJAN.Value = mlngCD
+        paraMIX.Value = mintMIX
+        paraHENDATE.Value = mintHENDATE
+        paraKOSDATE.Value = mintKOSDATE
+        paraKOSTIME.Value = mintKOSTIME
+        paraTNMTNO.Value = mintTNMTNO
+        paraPGMID.Value = mstrPGMID
         '
         With CMD.Parameters
-            .Add(WK_PARAM4)
-            .Add(WK_PARAM5)
-            .Add(WK_PARAM6)
-            .Add(WK_PARAM7)
-            .Add(WK_PARAM8)
-            .Add(WK_PARAM9)
-            .Add(WK_PARAM1)
-            .Add(WK_PARAM2)
-            .Add(WK_PARAM3)
+            .Add(paraMIX)
+            .Add(paraHENDATE)
+            .Add(paraKOSDATE)
+            .Add(paraKOSTIME)
+            .Add(paraTNMTNO)
+            .Add(paraPGMID)
+            .Add(paraKAISYA)
+            .Add(paraTENPO)
+            .Add(paraJAN)
         End With
         FncSyohn_UpDate配列_H1218NI = FncSQL_write_Exec_No(CMD, SQL)
         CMD = Nothing
