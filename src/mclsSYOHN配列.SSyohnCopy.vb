@@ -17,7 +17,7 @@ Partial Public Class mclsSYOHN配列
         ' This True is always replaced by the result of FncSQL_write_Exec_No below.
         FncSSyohn_InsertSelect配列 = True
 
-        Dim objOraPara As OracleParameter
+        Dim objOraParaKAISYA As OracleParameter
         Dim objOraParaTENPO As OracleParameter
         Dim objOraParaCD As OracleParameter
         Dim objOraCmd As New OracleCommand
@@ -303,22 +303,22 @@ Partial Public Class mclsSYOHN配列
         strSQL += " AND CD= :JAN "
 
         'パラメータ設定
-        objOraPara = New OracleParameter("KAISYA", OracleDbType.Int32)
+        objOraParaKAISYA = New OracleParameter("KAISYA", OracleDbType.Int32)
         objOraParaTENPO = New OracleParameter("TENPO", OracleDbType.Int32)
         ' The CD key is bound under the name JAN. It is Int64 to match the Long array mlngCD.
         objOraParaCD = New OracleParameter("JAN", OracleDbType.Int64)
 
-        objOraPara.Direction = ParameterDirection.Input
+        objOraParaKAISYA.Direction = ParameterDirection.Input
         objOraParaTENPO.Direction = ParameterDirection.Input
         objOraParaCD.Direction = ParameterDirection.Input
 
-        objOraPara.Value = mintKAISYA
+        objOraParaKAISYA.Value = mintKAISYA
         objOraParaTENPO.Value = mintTENPO
         objOraParaCD.Value = mlngCD
         ' ODP.NET binds by position by default, so parameters are added in the order their
         ' placeholders first appear: KAISYA, TENPO, JAN.
         With objOraCmd
-            .Parameters.Add(objOraPara)
+            .Parameters.Add(objOraParaKAISYA)
             .Parameters.Add(objOraParaTENPO)
             .Parameters.Add(objOraParaCD)
         End With
@@ -343,7 +343,7 @@ Partial Public Class mclsSYOHN配列
         ' the history row.
         FncSSyohn_InsertSelect配列_Ten0 = True
 
-        Dim objOraPara As OracleParameter
+        Dim objOraParaKAISYA As OracleParameter
         Dim objOraParaTENPO As OracleParameter
         Dim objOraParaCD As OracleParameter
         Dim objOraCmd As New OracleCommand
@@ -630,15 +630,15 @@ Partial Public Class mclsSYOHN配列
         strSQL += " AND CD= :JAN "
 
         'パラメータ設定
-        objOraPara = New OracleParameter("KAISYA", OracleDbType.Int32)
+        objOraParaKAISYA = New OracleParameter("KAISYA", OracleDbType.Int32)
         objOraParaTENPO = New OracleParameter("TENPO", OracleDbType.Int32)
         objOraParaCD = New OracleParameter("JAN", OracleDbType.Int64)
 
-        objOraPara.Direction = ParameterDirection.Input
+        objOraParaKAISYA.Direction = ParameterDirection.Input
         objOraParaTENPO.Direction = ParameterDirection.Input
         objOraParaCD.Direction = ParameterDirection.Input
 
-        objOraPara.Value = mintKAISYA
+        objOraParaKAISYA.Value = mintKAISYA
         objOraParaTENPO.Value = mintTENPO
         objOraParaCD.Value = mlngCD
         ' The order differs from the other methods because :TENPO appears in the SELECT list
@@ -647,7 +647,7 @@ Partial Public Class mclsSYOHN配列
         ' company numbers written as TENPO.
         With objOraCmd
             .Parameters.Add(objOraParaTENPO)    'INSERT文(最初)の:TENPO用
-            .Parameters.Add(objOraPara)
+            .Parameters.Add(objOraParaKAISYA)
             .Parameters.Add(objOraParaCD)
         End With
         FncSSyohn_InsertSelect配列_Ten0 = FncSQL_write_Exec_No(objOraCmd, strSQL)
@@ -669,8 +669,8 @@ Partial Public Class mclsSYOHN配列
 
         FncSSyohn_Select配列 = True
 
-        Dim objOraPara As OracleParameter
-        Dim objOraParaTEMPO As OracleParameter
+        Dim objOraParaKAISYA As OracleParameter
+        Dim objOraParaTENPO As OracleParameter
         Dim objOraParaCD As OracleParameter
         Dim objOraCmd As New OracleCommand
         Dim strSQL As String
@@ -683,20 +683,20 @@ Partial Public Class mclsSYOHN配列
         strSQL += " AND CD= :JAN "
 
         'パラメータ設定
-        objOraPara = New OracleParameter("KAISYA", OracleDbType.Int32)
-        objOraParaTEMPO = New OracleParameter("TENPO", OracleDbType.Int32)
+        objOraParaKAISYA = New OracleParameter("KAISYA", OracleDbType.Int32)
+        objOraParaTENPO = New OracleParameter("TENPO", OracleDbType.Int32)
         objOraParaCD = New OracleParameter("JAN", OracleDbType.Int64)
 
-        objOraPara.Direction = ParameterDirection.Input
-        objOraParaTEMPO.Direction = ParameterDirection.Input
+        objOraParaKAISYA.Direction = ParameterDirection.Input
+        objOraParaTENPO.Direction = ParameterDirection.Input
         objOraParaCD.Direction = ParameterDirection.Input
 
-        objOraPara.Value = mintKAISYA
-        objOraParaTEMPO.Value = mintTENPO
+        objOraParaKAISYA.Value = mintKAISYA
+        objOraParaTENPO.Value = mintTENPO
         objOraParaCD.Value = mlngCD
         With objOraCmd
-            .Parameters.Add(objOraPara)
-            .Parameters.Add(objOraParaTEMPO)
+            .Parameters.Add(objOraParaKAISYA)
+            .Parameters.Add(objOraParaTENPO)
             .Parameters.Add(objOraParaCD)
         End With
         FncSSyohn_Select配列 = FncSQL_Read_Exec_Table(objOraCmd, Nothing, strSQL, New DataTable)
@@ -720,14 +720,14 @@ Partial Public Class mclsSYOHN配列
 
         FncSyohn_UpDate_H1294MT = True
 
-        Dim objOraPara As OracleParameter
+        Dim objOraParaKAISYA As OracleParameter
         Dim objOraParaCD As OracleParameter
         Dim objOraParaTENPO As OracleParameter
-        Dim objOraParam1 As OracleParameter
-        Dim objOraParam2 As OracleParameter
-        Dim objOraParam3 As OracleParameter
-        Dim objOraParam4 As OracleParameter
-        Dim objOraParam5 As OracleParameter
+        Dim objOraParaDELDATE As OracleParameter
+        Dim objOraParaKOSDATE As OracleParameter
+        Dim objOraParaKOSTIME As OracleParameter
+        Dim objOraParaTNMTNO As OracleParameter
+        Dim objOraParaPGMID As OracleParameter
         Dim objOraCmd As New OracleCommand
         Dim strSQL As String
 
@@ -748,45 +748,45 @@ Partial Public Class mclsSYOHN配列
         strSQL += " AND CD= :JAN "
 
         'パラメータ設定
-        objOraPara = New OracleParameter("KAISYA", OracleDbType.Int32)
+        objOraParaKAISYA = New OracleParameter("KAISYA", OracleDbType.Int32)
         objOraParaTENPO = New OracleParameter("TENPO", OracleDbType.Int32)
         objOraParaCD = New OracleParameter("JAN", OracleDbType.Int64)
         ' DELDATE, KOSDATE, KOSTIME and TNMTNO are Int32 to match their Integer arrays. PGMID is
         ' Varchar2 from the String array.
-        objOraParam1 = New OracleParameter("DELDATE", OracleDbType.Int32)
-        objOraParam2 = New OracleParameter("KOSDATE", OracleDbType.Int32)
-        objOraParam3 = New OracleParameter("KOSTIME", OracleDbType.Int32)
-        objOraParam4 = New OracleParameter("TNMTNO", OracleDbType.Int32)
-        objOraParam5 = New OracleParameter("PGMID", OracleDbType.Varchar2)
+        objOraParaDELDATE = New OracleParameter("DELDATE", OracleDbType.Int32)
+        objOraParaKOSDATE = New OracleParameter("KOSDATE", OracleDbType.Int32)
+        objOraParaKOSTIME = New OracleParameter("KOSTIME", OracleDbType.Int32)
+        objOraParaTNMTNO = New OracleParameter("TNMTNO", OracleDbType.Int32)
+        objOraParaPGMID = New OracleParameter("PGMID", OracleDbType.Varchar2)
 
-        objOraPara.Direction = ParameterDirection.Input
+        objOraParaKAISYA.Direction = ParameterDirection.Input
         objOraParaTENPO.Direction = ParameterDirection.Input
         objOraParaCD.Direction = ParameterDirection.Input
-        objOraParam1.Direction = ParameterDirection.Input
-        objOraParam2.Direction = ParameterDirection.Input
-        objOraParam3.Direction = ParameterDirection.Input
-        objOraParam4.Direction = ParameterDirection.Input
-        objOraParam5.Direction = ParameterDirection.Input
+        objOraParaDELDATE.Direction = ParameterDirection.Input
+        objOraParaKOSDATE.Direction = ParameterDirection.Input
+        objOraParaKOSTIME.Direction = ParameterDirection.Input
+        objOraParaTNMTNO.Direction = ParameterDirection.Input
+        objOraParaPGMID.Direction = ParameterDirection.Input
 
-        objOraPara.Value = mintKAISYA
+        objOraParaKAISYA.Value = mintKAISYA
         objOraParaTENPO.Value = mintTENPO
         objOraParaCD.Value = mlngCD
-        objOraParam1.Value = mintDELDATE
-        objOraParam2.Value = mintKOSDATE
-        objOraParam3.Value = mintKOSTIME
-        objOraParam4.Value = mintTNMTNO
-        objOraParam5.Value = mstrPGMID
+        objOraParaDELDATE.Value = mintDELDATE
+        objOraParaKOSDATE.Value = mintKOSDATE
+        objOraParaKOSTIME.Value = mintKOSTIME
+        objOraParaTNMTNO.Value = mintTNMTNO
+        objOraParaPGMID.Value = mstrPGMID
         ' The SET placeholders come before the WHERE ones, so the five stamp parameters are added
         ' first, then KAISYA, TENPO and JAN. Element i of each stamp array goes to the item named
         ' by element i of the key arrays. For example, mintDELDATE(2) applies to the item with
         ' mintKAISYA(2), mintTENPO(2) and mlngCD(2).
         With objOraCmd
-            .Parameters.Add(objOraParam1)
-            .Parameters.Add(objOraParam2)
-            .Parameters.Add(objOraParam3)
-            .Parameters.Add(objOraParam4)
-            .Parameters.Add(objOraParam5)
-            .Parameters.Add(objOraPara)
+            .Parameters.Add(objOraParaDELDATE)
+            .Parameters.Add(objOraParaKOSDATE)
+            .Parameters.Add(objOraParaKOSTIME)
+            .Parameters.Add(objOraParaTNMTNO)
+            .Parameters.Add(objOraParaPGMID)
+            .Parameters.Add(objOraParaKAISYA)
             .Parameters.Add(objOraParaTENPO)
             .Parameters.Add(objOraParaCD)
         End With
