@@ -28,13 +28,13 @@ Partial Public Class mclsSYOHN配列
         ' Copies the SYOHN rows keyed by the KAISYA, TENPO and JAN arrays into SSYOHN with DELFLAG
         ' 3. The result is whatever FncSQL_write_Exec_No returns; the True set below is always
         ' overwritten.
-        Dim sql As New OracleCommand
+        Dim cmdDB As New OracleCommand
         Dim strSQL__1 As String
         Dim bln As Boolean
         Dim objCDs As OracleParameter
 
-        Dim objKSNs As OracleParameter
-        Dim objKSCs As OracleParameter
+        Dim objKAISYAs As OracleParameter
+        Dim objTENPOs As OracleParameter
 
         '戻り値の初期化
         FncSSyohn_InsertSelect_H1294MT = True
@@ -338,29 +338,29 @@ Partial Public Class mclsSYOHN配列
         strSQL__1 = strSQL__1 & " AND CD= :JAN "
 
         ''**** パラメータ設定 ******
-        objKSNs = New OracleParameter("KAISYA", OracleDbType.Int32)
-        objKSCs = New OracleParameter("TENPO", OracleDbType.Int32)
+        objKAISYAs = New OracleParameter("KAISYA", OracleDbType.Int32)
+        objTENPOs = New OracleParameter("TENPO", OracleDbType.Int32)
         objCDs = New OracleParameter("JAN", OracleDbType.Int64)
-        objKSNs.Direction = ParameterDirection.Input
-        objKSCs.Direction = ParameterDirection.Input
+        objKAISYAs.Direction = ParameterDirection.Input
+        objTENPOs.Direction = ParameterDirection.Input
         objCDs.Direction = ParameterDirection.Input
 
         ' The three key arrays are passed whole as parameter values, so element i of each array
         ' belongs to the same product. The three arrays must have the same length.
-        objKSNs.Value = mintKAISYA
-        objKSCs.Value = mintTENPO
+        objKAISYAs.Value = mintKAISYA
+        objTENPOs.Value = mintTENPO
         objCDs.Value = mlngCD
 
-        With sql
-            .Parameters.Add(objKSNs)
-            .Parameters.Add(objKSCs)
+        With cmdDB
+            .Parameters.Add(objKAISYAs)
+            .Parameters.Add(objTENPOs)
             .Parameters.Add(objCDs)
         End With
 
         ' The result of the write helper is passed back unchanged.
-        bln = FncSQL_write_Exec_No(sql, strSQL__1)
+        bln = FncSQL_write_Exec_No(cmdDB, strSQL__1)
 
-        sql = Nothing
+        cmdDB = Nothing
 
         '戻り値の設定
         FncSSyohn_InsertSelect_H1294MT = bln
@@ -387,14 +387,14 @@ Partial Public Class mclsSYOHN配列
         Dim objTZAIKOs As OracleParameter
         Dim objZHADATEs As OracleParameter
         Dim objHATDATEs As OracleParameter
-        Dim objSSDATEs As OracleParameter
+        Dim objSETDATEs As OracleParameter
         Dim objHENDATEs As OracleParameter
         Dim objKOSDATEs As OracleParameter
         Dim objKOSTIMEs As OracleParameter
         Dim objTNMTNOs As OracleParameter
         Dim objPGMIDs As OracleParameter
-        Dim objKSNs As OracleParameter
-        Dim objKSCs As OracleParameter
+        Dim objKAISYAs As OracleParameter
+        Dim objTENPOs As OracleParameter
 
         '戻り値の初期化
         FncSyohnH_Insert配列 = True
@@ -442,8 +442,8 @@ Partial Public Class mclsSYOHN配列
         strSQL__1 = strSQL__1 & " )"
 
         ''**** パラメータ設定 ******
-        objKSNs = New OracleParameter("KAISYA", OracleDbType.Int32)
-        objKSCs = New OracleParameter("TENPO", OracleDbType.Int32)
+        objKAISYAs = New OracleParameter("KAISYA", OracleDbType.Int32)
+        objTENPOs = New OracleParameter("TENPO", OracleDbType.Int32)
         objCDs = New OracleParameter("JAN", OracleDbType.Int64)
         objHKUBNs = New OracleParameter("HKUBN", OracleDbType.Int32)
         objHATENs = New OracleParameter("HATEN", OracleDbType.Int32)
@@ -451,14 +451,14 @@ Partial Public Class mclsSYOHN配列
         objTZAIKOs = New OracleParameter("TZAIKO", OracleDbType.Decimal)
         objZHADATEs = New OracleParameter("ZHADATE", OracleDbType.Int32)
         objHATDATEs = New OracleParameter("HATDATE", OracleDbType.Int32)
-        objSSDATEs = New OracleParameter("SETDATE", OracleDbType.Int32)
+        objSETDATEs = New OracleParameter("SETDATE", OracleDbType.Int32)
         objHENDATEs = New OracleParameter("HENDATE", OracleDbType.Int32)
         objKOSDATEs = New OracleParameter("KOSDATE", OracleDbType.Int32)
         objKOSTIMEs = New OracleParameter("KOSTIME", OracleDbType.Int32)
         objTNMTNOs = New OracleParameter("TNMTNO", OracleDbType.Int32)
         objPGMIDs = New OracleParameter("PGMID", OracleDbType.Varchar2)
-        objKSNs.Direction = ParameterDirection.Input
-        objKSCs.Direction = ParameterDirection.Input
+        objKAISYAs.Direction = ParameterDirection.Input
+        objTENPOs.Direction = ParameterDirection.Input
         objCDs.Direction = ParameterDirection.Input
         objHKUBNs.Direction = ParameterDirection.Input
         objHATENs.Direction = ParameterDirection.Input
@@ -466,7 +466,7 @@ Partial Public Class mclsSYOHN配列
         objTZAIKOs.Direction = ParameterDirection.Input
         objZHADATEs.Direction = ParameterDirection.Input
         objHATDATEs.Direction = ParameterDirection.Input
-        objSSDATEs.Direction = ParameterDirection.Input
+        objSETDATEs.Direction = ParameterDirection.Input
         objHENDATEs.Direction = ParameterDirection.Input
         objKOSDATEs.Direction = ParameterDirection.Input
         objKOSTIMEs.Direction = ParameterDirection.Input
@@ -475,8 +475,8 @@ Partial Public Class mclsSYOHN配列
 
         ' Every value is a whole array, so element i of each array forms one SYOHN_H row. All
         ' fifteen arrays must have the same length as mlngCD.
-        objKSNs.Value = mintKAISYA
-        objKSCs.Value = mintTENPO
+        objKAISYAs.Value = mintKAISYA
+        objTENPOs.Value = mintTENPO
         objCDs.Value = mlngCD
         objHKUBNs.Value = mintHKUBN
         objHATENs.Value = mintHATEN
@@ -484,7 +484,7 @@ Partial Public Class mclsSYOHN配列
         objTZAIKOs.Value = mdecTZAIKO
         objZHADATEs.Value = mintZHADATE
         objHATDATEs.Value = mintHATDATE
-        objSSDATEs.Value = mintSETDATE
+        objSETDATEs.Value = mintSETDATE
         objHENDATEs.Value = mintHENDATE
         objKOSDATEs.Value = mintKOSDATE
         objKOSTIMEs.Value = mintKOSTIME
@@ -494,8 +494,8 @@ Partial Public Class mclsSYOHN配列
         ' Parameters are added in placeholder order, KAISYA through PGMID. That order binds
         ' correctly whether the provider binds by name or by position.
         With cmdDB
-            .Parameters.Add(objKSNs)
-            .Parameters.Add(objKSCs)
+            .Parameters.Add(objKAISYAs)
+            .Parameters.Add(objTENPOs)
             .Parameters.Add(objCDs)
             .Parameters.Add(objHKUBNs)
             .Parameters.Add(objHATENs)
@@ -503,7 +503,7 @@ Partial Public Class mclsSYOHN配列
             .Parameters.Add(objTZAIKOs)
             .Parameters.Add(objZHADATEs)
             .Parameters.Add(objHATDATEs)
-            .Parameters.Add(objSSDATEs)
+            .Parameters.Add(objSETDATEs)
             .Parameters.Add(objHENDATEs)
             .Parameters.Add(objKOSDATEs)
             .Parameters.Add(objKOSTIMEs)
@@ -603,14 +603,14 @@ Partial Public Class mclsSYOHN配列
         Dim objTZAIKOs As OracleParameter
         Dim objZHADATEs As OracleParameter
         Dim objHATDATEs As OracleParameter
-        Dim objSSDATEs As OracleParameter
+        Dim objSETDATEs As OracleParameter
         Dim objHENDATEs As OracleParameter
         Dim objKOSDATEs As OracleParameter
         Dim objKOSTIMEs As OracleParameter
         Dim objTNMTNOs As OracleParameter
         Dim objPGMIDs As OracleParameter
-        Dim objKSNs As OracleParameter
-        Dim objKSCs As OracleParameter
+        Dim objKAISYAs As OracleParameter
+        Dim objTENPOs As OracleParameter
 
         '戻り値の初期化
         FncSyohnH_Update配列 = True
@@ -658,8 +658,8 @@ Partial Public Class mclsSYOHN配列
         strSQL__1 = strSQL__1 & " AND CD= :JAN "
 
         ''**** パラメータ設定 ******
-        objKSNs = New OracleParameter("KAISYA", OracleDbType.Int32)
-        objKSCs = New OracleParameter("TENPO", OracleDbType.Int32)
+        objKAISYAs = New OracleParameter("KAISYA", OracleDbType.Int32)
+        objTENPOs = New OracleParameter("TENPO", OracleDbType.Int32)
         objCDs = New OracleParameter("JAN", OracleDbType.Int64)
         objHKUBNs = New OracleParameter("HKUBN", OracleDbType.Int32)
         objHATENs = New OracleParameter("HATEN", OracleDbType.Int32)
@@ -667,14 +667,14 @@ Partial Public Class mclsSYOHN配列
         objTZAIKOs = New OracleParameter("TZAIKO", OracleDbType.Decimal)
         objZHADATEs = New OracleParameter("ZHADATE", OracleDbType.Int32)
         objHATDATEs = New OracleParameter("HATDATE", OracleDbType.Int32)
-        objSSDATEs = New OracleParameter("SETDATE", OracleDbType.Int32)
+        objSETDATEs = New OracleParameter("SETDATE", OracleDbType.Int32)
         objHENDATEs = New OracleParameter("HENDATE", OracleDbType.Int32)
         objKOSDATEs = New OracleParameter("KOSDATE", OracleDbType.Int32)
         objKOSTIMEs = New OracleParameter("KOSTIME", OracleDbType.Int32)
         objTNMTNOs = New OracleParameter("TNMTNO", OracleDbType.Int32)
         objPGMIDs = New OracleParameter("PGMID", OracleDbType.Varchar2)
-        objKSNs.Direction = ParameterDirection.Input
-        objKSCs.Direction = ParameterDirection.Input
+        objKAISYAs.Direction = ParameterDirection.Input
+        objTENPOs.Direction = ParameterDirection.Input
         objCDs.Direction = ParameterDirection.Input
         objHKUBNs.Direction = ParameterDirection.Input
         objHATENs.Direction = ParameterDirection.Input
@@ -682,14 +682,14 @@ Partial Public Class mclsSYOHN配列
         objTZAIKOs.Direction = ParameterDirection.Input
         objHATDATEs.Direction = ParameterDirection.Input
         objZHADATEs.Direction = ParameterDirection.Input
-        objSSDATEs.Direction = ParameterDirection.Input
+        objSETDATEs.Direction = ParameterDirection.Input
         objHENDATEs.Direction = ParameterDirection.Input
         objKOSDATEs.Direction = ParameterDirection.Input
         objKOSTIMEs.Direction = ParameterDirection.Input
         objTNMTNOs.Direction = ParameterDirection.Input
         objPGMIDs.Direction = ParameterDirection.Input
-        objKSNs.Value = mintKAISYA
-        objKSCs.Value = mintTENPO
+        objKAISYAs.Value = mintKAISYA
+        objTENPOs.Value = mintTENPO
         objCDs.Value = mlngCD
         objHKUBNs.Value = mintHKUBN
         objHATENs.Value = mintHATEN
@@ -697,7 +697,7 @@ Partial Public Class mclsSYOHN配列
         objTZAIKOs.Value = mdecTZAIKO
         objHATDATEs.Value = mintHATDATE
         objZHADATEs.Value = mintZHADATE
-        objSSDATEs.Value = mintSETDATE
+        objSETDATEs.Value = mintSETDATE
         objHENDATEs.Value = mintHENDATE
         objKOSDATEs.Value = mintKOSDATE
         objKOSTIMEs.Value = mintKOSTIME
@@ -733,8 +733,8 @@ Partial Public Class mclsSYOHN配列
             .Parameters.Add(objPGMIDs)
             ' The key parameters go last because their placeholders sit in the WHERE clause, after
             ' every SET placeholder.
-            .Parameters.Add(objKSNs)
-            .Parameters.Add(objKSCs)
+            .Parameters.Add(objKAISYAs)
+            .Parameters.Add(objTENPOs)
             .Parameters.Add(objCDs)
         End With
 
