@@ -11,7 +11,7 @@ Partial Public Class mclsSYOHN配列
     ' 返り値    :True=正常終了 , False=異常終了
     '-------------------------------------------------------------------------------
     Public Function FncSyohn_Select_F1280MTA(ByRef dtbtable As DataTable) As Boolean
-        Dim intRtn As Boolean = True
+        Dim blnRtn As Boolean = True
         Dim cmdDB As New OracleCommand
         Dim drDR As OracleDataReader = Nothing
         Dim strQuery As String = ""
@@ -58,12 +58,12 @@ Partial Public Class mclsSYOHN配列
         strQuery = strQuery & " AND Z.TJAN   = A.CD " & vbCrLf
 
         ' SQL発行
-        intRtn = FncSQL_Read_Exec_Table(cmdDB, drDR, strQuery, dtbtable)
+        blnRtn = FncSQL_Read_Exec_Table(cmdDB, drDR, strQuery, dtbtable)
 
         cmdDB = Nothing
         drDR = Nothing
 
-        Return intRtn
+        Return blnRtn
 
     End Function
 
