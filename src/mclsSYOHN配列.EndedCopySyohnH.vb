@@ -532,7 +532,6 @@ Partial Public Class mclsSYOHN配列
         ' gintTNMTNO of store gintTENPO. The array fields play no part here; only the three
         ' g-prefixed keys are used.
         Dim cmdDB As New OracleCommand
-        Dim rsODR As OracleDataReader = Nothing
         Dim strSQL__1 As String
         Dim bln As Boolean
 
@@ -572,10 +571,9 @@ Partial Public Class mclsSYOHN配列
         strSQL__1 = strSQL__1 & " AND Z.TJAN   = A.CD " & vbCrLf
 
         'SQLの実行
-        bln = FncSQL_Read_Exec_Table(cmdDB, rsODR, strSQL__1, dtbTable)
+        bln = FncSQL_Read_Exec_Table(cmdDB, Nothing, strSQL__1, dtbTable)
 
         cmdDB = Nothing
-        rsODR = Nothing
 
         '戻り値の設定
         FncSyohnH_Select_F1280MTA = bln

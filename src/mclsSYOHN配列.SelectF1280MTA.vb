@@ -13,7 +13,6 @@ Partial Public Class mclsSYOHN配列
     Public Function FncSyohn_Select_F1280MTA(ByRef dtbtable As DataTable) As Boolean
         Dim blnRtn As Boolean = True
         Dim cmdDB As New OracleCommand
-        Dim drDR As OracleDataReader = Nothing
         Dim strQuery As String = ""
 
         '---------------------------------------
@@ -58,10 +57,9 @@ Partial Public Class mclsSYOHN配列
         strQuery = strQuery & " AND Z.TJAN   = A.CD " & vbCrLf
 
         ' SQL発行
-        blnRtn = FncSQL_Read_Exec_Table(cmdDB, drDR, strQuery, dtbtable)
+        blnRtn = FncSQL_Read_Exec_Table(cmdDB, Nothing, strQuery, dtbtable)
 
         cmdDB = Nothing
-        drDR = Nothing
 
         Return blnRtn
 

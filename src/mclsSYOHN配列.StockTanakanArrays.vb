@@ -1,6 +1,5 @@
 Partial Public Class mclsSYOHN配列
     Public Function FncSyohn_在庫_UpDate配列() As Boolean
-        Const THIS_METHOD_NAME As String = "FncSyohn_在庫_UpDate配列"
         FncSyohn_在庫_UpDate配列 = True
         Dim CMD As New Oracle.DataAccess.Client.OracleCommand
         Dim SQL As String = ""
@@ -82,7 +81,6 @@ Partial Public Class mclsSYOHN配列
         CMD = Nothing
     End Function
     Public Function FncTanakan_Delete() As Boolean
-        Const THIS_METHOD_NAME As String = "FncTanakan_Delete"
         FncTanakan_Delete = True
         Dim CMD As New Oracle.DataAccess.Client.OracleCommand
         Dim csSQL As String = ""
@@ -100,7 +98,6 @@ Partial Public Class mclsSYOHN配列
         CMD = Nothing
     End Function
     Public Function FncTanakan_Insert配列() As Boolean
-        Const THIS_METHOD_NAME As String = "FncTanakan_Insert配列"
         FncTanakan_Insert配列 = True
         '
         Dim CMD As New Oracle.DataAccess.Client.OracleCommand
@@ -172,7 +169,6 @@ Partial Public Class mclsSYOHN配列
         CMD = Nothing
     End Function
     Public Function FncSyohn_UpDate配列_H1218NI() As Boolean
-        Const THIS_METHOD_NAME As String = "FncSyohn_UpDate配列_H1218NI"
         FncSyohn_UpDate配列_H1218NI = True
         Dim CMD As New Oracle.DataAccess.Client.OracleCommand
         Dim SQL As String = ""

@@ -564,7 +564,6 @@ Partial Public Class mclsSYOHN配列
         ' Runs one write statement for all gintMax rows under mtrnOracle. mcnnMate must be open
         ' and mtrnOracle begun on it before the call. Returns True once the statement runs without
         ' an exception; the affected-row count is not checked.
-        Dim lngRtn_Exec_Sql As Integer    '戻り値(実行結果)
         ' A failure on any array element fails the whole statement. With gintMax = 3 and row 2
         ' rejected, rows 0 and 1 are not kept either.
         Try
@@ -582,7 +581,7 @@ Partial Public Class mclsSYOHN配列
             mcmdMATE.Transaction = mtrnOracle '2013/01/30　トランザクション追加
 
             '実行
-            lngRtn_Exec_Sql = mcmdMATE.ExecuteNonQuery()                 'SQL文実行
+            mcmdMATE.ExecuteNonQuery()                 'SQL文実行
 
             Return True
 
@@ -632,7 +631,7 @@ Partial Public Class mclsSYOHN配列
             ' OverwriteChanges replaces both current and original values of rows already in the
             ' table. The Clear just before it empties the table first, so a failure during loading
             ' can leave it empty or partly filled.
-            dtbTable.Load(CType(mdrdMate, IDataReader), LoadOption.OverwriteChanges)
+            dtbTable.Load(mdrdMate, LoadOption.OverwriteChanges)
 
             FncSQL_Read_Exec_Table = True
 
